@@ -23,11 +23,15 @@ Public Class Form1
                     ' halves to even. The levels are therefore 0, 42, 85, 128, 170, 212, 255 (42.5
                     ' becomes 42, 127.5 becomes 128, 212.5 becomes 212). 90*R/6 is always the
                     ' whole number 15R.
-                    g1.FillRectangle(New SolidBrush(Color.FromArgb(255, 255 * R / 6, 255 * G / 6, 255 * B / 6)),
-                                    New Rectangle(90 * R / 6 + 110 * B, 90 * G / 6, 15, 15))
+                    Using br As New SolidBrush(Color.FromArgb(255, 255 * R / 6, 255 * G / 6, 255 * B / 6))
+                        g1.FillRectangle(br, New Rectangle(90 * R / 6 + 110 * B, 90 * G / 6, 15, 15))
+                    End Using
                 Next
             Next
         Next
+        g1.Dispose()
+        ' On Button3 the palette drawn before is freed as this one replaces it.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = bmp
     End Sub
     ''' <summary>
@@ -346,6 +350,8 @@ Public Class Form1
                 Next
             Next
         Next
+        g2.Dispose()
+        If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
         PictureBox2.Image = bmp2
         ' Radio numbers do not follow formula names (RadioButton4 is S2, RadioButton7 is S1). This
         ' list, the branch comments and the Designer texts have to agree.
@@ -622,6 +628,8 @@ Public Class Form1
                 Next
             Next
         Next
+        g3.Dispose()
+        If PictureBox3.Image IsNot Nothing Then PictureBox3.Image.Dispose()
         PictureBox3.Image = bmp3
         If RadioButton1.Checked = True Then
             Label2.Text = "L1"
@@ -720,10 +728,15 @@ Public Class Form1
 
     ''' <summary>
     ''' Saves PictureBox2, the upper result drawn by Button1, with the same extension rule as dialog
-    ''' 1.
+    ''' 1. Before Button1, or after Button3, there is no result: the name is refused and the dialog
+    ''' stays open.
     ''' </summary>
     Private Sub SaveFileDialog2_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog2.FileOk
         'Save先が指定された
+        If PictureBox2.Image Is Nothing Then
+            e.Cancel = True
+            Exit Sub
+        End If
         Dim fn As String = System.IO.Path.GetExtension(SaveFileDialog2.FileName).ToUpper
         If fn = ".BMP" Then
             PictureBox2.Image.Save(SaveFileDialog2.FileName, System.Drawing.Imaging.ImageFormat.Bmp)

@@ -152,6 +152,13 @@ Public Class Form1Tests
     <Fact>
     Public Sub Output2SavesTheUpperResult()
         Using f = Shown()
+            ' Before 上段 there is no result: the name is refused and nothing is written.
+            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+            f.SaveFileDialog2.FileName = path
+            Dim refused As New CancelEventArgs()
+            GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.SaveFileDialog2, {refused})
+            Assert.True(refused.Cancel)
+            Assert.False(File.Exists(path))
             Radio(f, 11).Checked = True
             f.Button1.PerformClick()
             SaveAs(f.SaveFileDialog2, f.PictureBox2)
