@@ -118,15 +118,20 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    ' Confirms a name in the dialog without opening it: FileOk runs the form's own handler.
+    ' Confirms a new temporary name in the dialog without opening it: FileOk runs the form's own
+    ' handler, and e tells whether the name was refused. Returns the name.
+    Private Shared Function Confirm(dialog As SaveFileDialog, extension As String, e As CancelEventArgs) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
+        dialog.FileName = path
+        GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dialog, {e})
+        Return path
+    End Function
+
     Private Shared Sub SaveAs(dialog As SaveFileDialog, source As PictureBox)
         Dim formats = {({".bmp", ImageFormat.Bmp}), ({".gif", ImageFormat.Gif}), ({".jpeg", ImageFormat.Jpeg}),
                        ({".png", ImageFormat.Png}), ({".PNG", ImageFormat.Png}), ({".jpg", Nothing})}
-        Dim onFileOk = GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.Instance Or BindingFlags.NonPublic)
         For Each fmt In formats
-            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & fmt(0))
-            dialog.FileName = path
-            onFileOk.Invoke(dialog, {New CancelEventArgs()})
+            Dim path = Confirm(dialog, fmt(0), New CancelEventArgs())
             If fmt(1) Is Nothing Then
                 Assert.False(File.Exists(path), fmt(0))
                 Continue For
@@ -153,10 +158,8 @@ Public Class Form1Tests
     Public Sub Output2SavesTheUpperResult()
         Using f = Shown()
             ' Before 上段 there is no result: the name is refused and nothing is written.
-            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
-            f.SaveFileDialog2.FileName = path
             Dim refused As New CancelEventArgs()
-            GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.SaveFileDialog2, {refused})
+            Dim path = Confirm(f.SaveFileDialog2, ".png", refused)
             Assert.True(refused.Cancel)
             Assert.False(File.Exists(path))
             Radio(f, 11).Checked = True
