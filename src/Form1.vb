@@ -714,14 +714,14 @@ Public Class Form1
     ''' </summary>
     Private Sub SaveFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
         'Save先が指定された
-        Dim fn As String = System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToUpper
-        If fn = ".BMP" Then
+        Dim extension As String = System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToUpper
+        If extension = ".BMP" Then
             PictureBox1.Image.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
-        ElseIf fn = ".GIF" Then
+        ElseIf extension = ".GIF" Then
             PictureBox1.Image.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Gif)
-        ElseIf fn = ".JPEG" Then
+        ElseIf extension = ".JPEG" Then
             PictureBox1.Image.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
-        ElseIf fn = ".PNG" Then
+        ElseIf extension = ".PNG" Then
             PictureBox1.Image.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
         End If
     End Sub
@@ -737,14 +737,14 @@ Public Class Form1
             e.Cancel = True
             Exit Sub
         End If
-        Dim fn As String = System.IO.Path.GetExtension(SaveFileDialog2.FileName).ToUpper
-        If fn = ".BMP" Then
+        Dim extension As String = System.IO.Path.GetExtension(SaveFileDialog2.FileName).ToUpper
+        If extension = ".BMP" Then
             PictureBox2.Image.Save(SaveFileDialog2.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
-        ElseIf fn = ".GIF" Then
+        ElseIf extension = ".GIF" Then
             PictureBox2.Image.Save(SaveFileDialog2.FileName, System.Drawing.Imaging.ImageFormat.Gif)
-        ElseIf fn = ".JPEG" Then
+        ElseIf extension = ".JPEG" Then
             PictureBox2.Image.Save(SaveFileDialog2.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
-        ElseIf fn = ".PNG" Then
+        ElseIf extension = ".PNG" Then
             PictureBox2.Image.Save(SaveFileDialog2.FileName, System.Drawing.Imaging.ImageFormat.Png)
         End If
     End Sub
